@@ -1,0 +1,3 @@
+Public Class FormPrincipalePreInstallation
+
+End Class
