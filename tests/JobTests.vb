@@ -8,6 +8,22 @@ Public Class JobTests
         Return CType(parent.Controls.Find(name, True).Single(), T)
     End Function
 
+    ' Runs the action and closes each modal box that it shows, returning their captions.
+    Private Shared Function CloseBoxes(action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           captions.Add(box.Text)
+                                           box.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return captions
+    End Function
+
     <Fact>
     Public Sub MainWindowShowsTheWholeChoiceWithItsBanner()
         Using form As New PreInstallation.FormPrincipalePreInstallation()
@@ -43,6 +59,37 @@ Public Class JobTests
         End Try
         Assert.True(File.Exists(Path.Combine(folder, chosen & ".ran")))
         Assert.False(File.Exists(Path.Combine(folder, other & ".ran")))
+    End Sub
+
+    <Fact>
+    Public Sub OkWithoutTheSetupShowsAnErrorInsteadOfEndingTheProgram()
+        Dim previous = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Try
+            Using form As New PreInstallation.FormPrincipalePreInstallation()
+                form.Show()
+                Dim captions = CloseBoxes(Sub() Find(Of Button)(form, "ButtonOk").PerformClick())
+                Assert.Equal({"DORDETEC HDSerialNumber Installation"}, captions)
+            End Using
+        Finally
+            Environment.CurrentDirectory = previous
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UninstallShowsItsErrorWhenTheEventLogFails()
+        ' A file where the log folder should be, so that no entry can be written.
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & Path.Combine(Path.GetTempFileName(), "log"))
+        Try
+            Using installer As New Installation.InstallerHDSerialNumber()
+                ' As installutil does here, the host calls the protected step itself.
+                Dim afterUninstall = GetType(Installation.InstallerHDSerialNumber).GetMethod("OnAfterUninstall", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim captions = CloseBoxes(Sub() afterUninstall.Invoke(installer, {New Hashtable()}))
+                Assert.Equal({"DORDETEC HDSerialNumber Installation"}, captions)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", Nothing)
+        End Try
     End Sub
 
     <Theory>

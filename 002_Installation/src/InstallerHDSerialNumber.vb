@@ -77,7 +77,11 @@ Private Sub InitializeComponent()
             System.Diagnostics.Process.Start(SITE_WEB)
 
         Catch ex As System.Exception
-            EventLogHDSerialNumberInstaller.WriteEntry(My.Application.Info.ProductName & ": " & "Erreur: OnAfterUninstall")
+            ' When the log itself failed, writing to it again would hide the message box.
+            Try
+                EventLogHDSerialNumberInstaller.WriteEntry(My.Application.Info.ProductName & ": " & "Erreur: OnAfterUninstall")
+            Catch
+            End Try
             System.Windows.Forms.MessageBox.Show("Erreur OnAfterUninstall" & ex.ToString, "DORDETEC HDSerialNumber Installation", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
         End Try
     End Sub
