@@ -24,6 +24,21 @@ Public Class JobTests
         Return captions
     End Function
 
+    ' Opens the main window in the folder, chooses the setup and presses Ok; returns the captions of the boxes shown.
+    Private Shared Function PressOk(folder As String, chosen As String) As List(Of String)
+        Dim previous = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            Using form As New PreInstallation.FormPrincipalePreInstallation()
+                form.Show()
+                Find(Of RadioButton)(form, "RadioButton" & chosen).Checked = True
+                Return CloseBoxes(Sub() Find(Of Button)(form, "ButtonOk").PerformClick())
+            End Using
+        Finally
+            Environment.CurrentDirectory = previous
+        End Try
+    End Function
+
     <Fact>
     Public Sub MainWindowShowsTheWholeChoiceWithItsBanner()
         Using form As New PreInstallation.FormPrincipalePreInstallation()
@@ -46,34 +61,15 @@ Public Class JobTests
             File.WriteAllText(setup, "#!/bin/sh" & vbLf & "sleep 1; touch " & name & ".ran" & vbLf)
             Process.Start("chmod", "+x " & setup).WaitForExit()
         Next
-        Dim previous = Environment.CurrentDirectory
-        Environment.CurrentDirectory = folder
-        Try
-            Using form As New PreInstallation.FormPrincipalePreInstallation()
-                form.Show()
-                Find(Of RadioButton)(form, "RadioButton" & chosen).Checked = True
-                Find(Of Button)(form, "ButtonOk").PerformClick()
-            End Using
-        Finally
-            Environment.CurrentDirectory = previous
-        End Try
+        Assert.Empty(PressOk(folder, chosen))
         Assert.True(File.Exists(Path.Combine(folder, chosen & ".ran")))
         Assert.False(File.Exists(Path.Combine(folder, other & ".ran")))
     End Sub
 
     <Fact>
     Public Sub OkWithoutTheSetupShowsAnErrorInsteadOfEndingTheProgram()
-        Dim previous = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-        Try
-            Using form As New PreInstallation.FormPrincipalePreInstallation()
-                form.Show()
-                Dim captions = CloseBoxes(Sub() Find(Of Button)(form, "ButtonOk").PerformClick())
-                Assert.Equal({"DORDETEC HDSerialNumber Installation"}, captions)
-            End Using
-        Finally
-            Environment.CurrentDirectory = previous
-        End Try
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Assert.Equal({"DORDETEC HDSerialNumber Installation"}, PressOk(folder, "Debug"))
     End Sub
 
     <Fact>
